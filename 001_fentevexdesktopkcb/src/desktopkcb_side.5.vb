@@ -1,0 +1,4 @@
+Partial Public Class desktopkcb_side
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -347,6 +347,36 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 		alweditkey.Enabled = false;
 	}
 
+	//保存时间
+
+	private void std_hour_SelectedItemChanged(object sender, System.EventArgs e)
+	{
+		// The std2 boxes share this handler, so the sender picks the file: HHMM, as Load reads it.
+		if (sender == std2_hour || sender == std2_minute)
+		{
+			System.IO.File.WriteAllText(Application.StartupPath + @"\lib\user\pwrtm.std2.dll", std2_hour.Text + std2_minute.Text);
+		}
+		else
+		{
+			System.IO.File.WriteAllText(Application.StartupPath + @"\lib\user\pwrtm.std.dll", std_hour.Text + std_minute.Text);
+		}
+	}
+
+	private void std_minute_SelectedItemChanged(object sender, System.EventArgs e)
+	{
+		std_hour_SelectedItemChanged(sender, e);
+	}
+
+	private void rst_hour_SelectedItemChanged(object sender, System.EventArgs e)
+	{
+		System.IO.File.WriteAllText(Application.StartupPath + @"\lib\user\pwrtm.rst.dll", rst_hour.Text + rst_minute.Text);
+	}
+
+	private void rst_minute_SelectedItemChanged(object sender, System.EventArgs e)
+	{
+		rst_hour_SelectedItemChanged(sender, e);
+	}
+
 	private void Button1_Click(object sender, System.EventArgs e)
 	{
 		ProcessStartInfo info = new ProcessStartInfo();

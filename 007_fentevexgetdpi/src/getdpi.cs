@@ -198,6 +198,12 @@ namespace fentevex.getdpi
             Dispose();
         }
 
+        private void openappmgr_Tick(object sender, global::System.EventArgs e)
+        {
+            // One-shot: nothing is named for it to open, so it only stops itself.
+            openappmgr.Enabled = false;
+        }
+
         private void Button1_Click(object sender, System.EventArgs e)
         {
         }

@@ -1,0 +1,47 @@
+Imports System.Collections.ObjectModel
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs the suite's programs as they run: from the app folder (Application.StartupPath, where
+''' the runner sits beside the built programs), each form's own My.Application given its command
+''' line, and the WinForms message loop pumped on the test's thread.
+''' </summary>
+Module App
+    Function AppPath(relative As String) As String
+        Return Path.Combine(Application.StartupPath, relative.Replace("\", "/"))
+    End Function
+
+    Function ReadData(relative As String) As String
+        Return File.ReadAllText(AppPath(relative))
+    End Function
+
+    Sub WriteData(relative As String, text As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(AppPath(relative)))
+        File.WriteAllText(AppPath(relative), text)
+    End Sub
+
+    Sub SetCommandLine(application As Object, ParamArray args() As String)
+        application.GetType().GetProperty("InternalCommandLine", BindingFlags.Instance Or BindingFlags.NonPublic) _
+            .SetValue(application, New ReadOnlyCollection(Of String)(args))
+    End Sub
+
+    Function PumpUntil(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
+        Dim deadline As Date = Now.AddSeconds(seconds)
+        Do Until condition() OrElse Now > deadline
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+        Return condition()
+    End Function
+
+    Sub Tick(timer As Timer)
+        GetType(Timer).GetMethod("OnTick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(timer, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Starts a program of the app folder as the programs start each other.</summary>
+    Function StartExe(exe As String, Optional args As String = "") As Process
+        Return Process.Start(New ProcessStartInfo(AppPath(exe), args) With {.UseShellExecute = False, .WorkingDirectory = Application.StartupPath})
+    End Function
+End Module

@@ -14,12 +14,26 @@ Module App
     End Function
 
     Function ReadData(relative As String) As String
-        Return File.ReadAllText(AppPath(relative))
+        Return If(File.Exists(AppPath(relative)), File.ReadAllText(AppPath(relative)), "")
     End Function
 
     Sub WriteData(relative As String, text As String)
         Directory.CreateDirectory(Path.GetDirectoryName(AppPath(relative)))
         File.WriteAllText(AppPath(relative), text)
+    End Sub
+
+    ''' <summary>The event log that eventlogsmgr keeps, and the starts that the stand-ins record.</summary>
+    Function EventLog() As String
+        Return ReadData("Eventlog\eventlog.txt")
+    End Function
+
+    Function Started() As String
+        Return ReadData("Eventlog\started.txt")
+    End Function
+
+    Sub ClearLogs()
+        File.Delete(AppPath("Eventlog\eventlog.txt"))
+        File.Delete(AppPath("Eventlog\started.txt"))
     End Sub
 
     Sub SetCommandLine(application As Object, ParamArray args() As String)
@@ -44,4 +58,30 @@ Module App
     Function StartExe(exe As String, Optional args As String = "") As Process
         Return Process.Start(New ProcessStartInfo(AppPath(exe), args) With {.UseShellExecute = False, .WorkingDirectory = Application.StartupPath})
     End Function
+
+    ''' <summary>The processes started from the app folder whose command line holds the text.</summary>
+    Function Running(commandLine As String) As Integer()
+        Dim found As New List(Of Integer)
+        For Each dir As String In Directory.GetDirectories("/proc")
+            Dim pid As Integer
+            If Integer.TryParse(Path.GetFileName(dir), pid) AndAlso pid <> Process.GetCurrentProcess().Id Then
+                Try
+                    Dim cmd As String = File.ReadAllText(dir & "/cmdline").Replace(ChrW(0), " ")
+                    If cmd.Contains(Application.StartupPath) AndAlso cmd.Contains(commandLine) Then found.Add(pid)
+                Catch ex As IOException
+                End Try
+            End If
+        Next
+        Return found.ToArray()
+    End Function
+
+    ''' <summary>Ends what a test's programs started, so that no window outlives its test.</summary>
+    Sub EndStartedPrograms()
+        For Each pid As Integer In Running("")
+            Try
+                Process.GetProcessById(pid).Kill()
+            Catch ex As ArgumentException
+            End Try
+        Next
+    End Sub
 End Module

@@ -1010,8 +1010,9 @@ Partial Public Class desktopkcb_side
                     FC_ltn_YZ = Me.Top : End If : End If : End If
         ' X first, then Y, e.g. Left 1818 and Top 0 give "18180000".
         System.IO.File.WriteAllText(Application.StartupPath + "\liveport\" & "dsktplsn.location.dll", FC_ltn_XZ & FC_ltn_YZ)
-        ' mk_op_to_100 is enabled on every pass, whatever the dock, including "top".
-        mk_op_to_100.Enabled = True
+        ' The bar fades in wherever it is shown. At "top" it is fading out, and a fade-in running
+        ' beside it would hold the opacity between the two, never reaching 0 or 1.
+        If disp_line_kcb <> "top" Then mk_op_to_100.Enabled = True
         ' Stops the timer, so the layout pass and its file writes run once until surface_re is
         ' enabled again.
         surface_re.Enabled = False

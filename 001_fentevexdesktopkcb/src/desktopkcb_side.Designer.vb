@@ -491,6 +491,7 @@ Partial Class desktopkcb_side
         '
         'scan_lsn_re_from_liveport
         '
+        Me.scan_lsn_re_from_liveport.Enabled = True
         Me.scan_lsn_re_from_liveport.Interval = 1000
         '
         'VDPT_auto_top

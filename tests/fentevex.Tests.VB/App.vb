@@ -50,9 +50,28 @@ Module App
         Return condition()
     End Function
 
-    Sub Tick(timer As Timer)
-        GetType(Timer).GetMethod("OnTick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(timer, {EventArgs.Empty})
+    Sub Tick(timer As Windows.Forms.Timer)
+        GetType(Windows.Forms.Timer).GetMethod("OnTick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(timer, {EventArgs.Empty})
     End Sub
+
+    ''' <summary>A click on a control, as the user's click raises it.</summary>
+    Sub Click(control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Closes each message box that opens while it runs, keeping the boxes' titles.</summary>
+    Function CloseMessageBoxes(owner As Form) As List(Of String)
+        Dim titles As New List(Of String)
+        Dim closer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler closer.Tick, Sub()
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If box.Modal Then titles.Add(box.Text) : box.Close()
+                                    Next
+                                End Sub
+        AddHandler owner.Disposed, Sub() closer.Dispose()
+        closer.Start()
+        Return titles
+    End Function
 
     ''' <summary>Starts a program of the app folder as the programs start each other.</summary>
     Function StartExe(exe As String, Optional args As String = "") As Process

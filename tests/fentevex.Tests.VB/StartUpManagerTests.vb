@@ -83,6 +83,7 @@ Public Class StartUpManagerTests
         Dim stopKey As String = ReadData("liveport\eacload_STOPkey.dll")
         ' A staged file of another version replaces the installed one; one of the same version is dropped.
         File.Copy(AppPath("System.Buffers.dll"), AppPath("Update\fentevex.Sysst.WPF.exe"), True)
+        File.Copy(AppPath("System.Memory.dll"), AppPath("Update\fentevex.Sysst.WPF.pdb"), True)
         File.Copy(AppPath("fentevex.UpdateChecker.exe"), AppPath("Update\fentevex.UpdateChecker.exe"), True)
         Dim installedChecker As Byte() = File.ReadAllBytes(AppPath("fentevex.UpdateChecker.exe"))
         ' The manager blocks its own thread while it updates, so the splash text is watched from another.
@@ -91,8 +92,8 @@ Public Class StartUpManagerTests
                                       Do While watching
                                           Dim text As String = ReadData("liveport\eacloadtext.dll")
                                           If text <> "" AndAlso (shown.Count = 0 OrElse shown.Last() <> text) Then shown.Add(text)
-                                          If Running("fentevex.load.exe alwstart").Length > 0 Then splashSeen = True
-                                          Thread.Sleep(20)
+                                          If Not splashSeen Then splashSeen = Running("fentevex.load.exe alwstart").Length > 0
+                                          Thread.Sleep(5)
                                       Loop
                                   End Sub)
         watcher.Start()
@@ -109,6 +110,7 @@ Public Class StartUpManagerTests
             Assert.Equal(splashText, ReadData("liveport\eacloadtext.dll"))
             Assert.NotEqual(stopKey, ReadData("liveport\eacload_STOPkey.dll"))
             Assert.Equal(File.ReadAllBytes(AppPath("System.Buffers.dll")), File.ReadAllBytes(AppPath("fentevex.Sysst.WPF.exe")))
+            Assert.Equal(File.ReadAllBytes(AppPath("System.Memory.dll")), File.ReadAllBytes(AppPath("fentevex.Sysst.WPF.pdb")))
             Assert.Equal(installedChecker, File.ReadAllBytes(AppPath("fentevex.UpdateChecker.exe")))
             Assert.Empty(Directory.GetFiles(AppPath("Update")))
         Finally

@@ -1,3 +1,4 @@
+' Stand-in, not part of the suite (see README, stubs/): the programs it starts that are not here.
 Imports System.IO
 
 ''' <summary>

@@ -1,3 +1,4 @@
+' Stand-in, not part of the suite (see README, stubs/): Windows Script Host's WScript.Shell.
 Imports System.IO
 Imports System.Runtime.InteropServices
 

@@ -52,9 +52,9 @@ Public Class MainWindow
         ' The flag file must exist, or ReadAllText throws. Setting False raises no event because
         ' False is the default, while setting True starts the helper.
         If File.ReadAllText(System.AppDomain.CurrentDomain.BaseDirectory + "\lib\sys\kcb.showyn.dll") = "1" Then
-            show_lsnsd.IsChecked = False
-        Else
             show_lsnsd.IsChecked = True
+        Else
+            show_lsnsd.IsChecked = False
         End If
 
 

@@ -8,6 +8,13 @@ Partial Public Class desktopkcb_side
     ''' time the timer is enabled.
     ''' </summary>
     Private Sub surface_re_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles surface_re.Tick
+        ' Dir returns an empty string when no file matches. So the default "right" is written only
+        ' when kcb.location.dll is absent, and an existing value is never overwritten.
+        Dim disp_line_kcbwD As String = Dir(Application.StartupPath + "\lib\sys\kcb.location.dll")
+        If Not disp_line_kcbwD = "" Then
+        Else
+            System.IO.File.WriteAllText(Application.StartupPath + "\lib\sys\kcb.location.dll", "right")
+        End If
         ' Only the value "top" leaves the form's visibility as it is, because that dock is
         ' displayed by desktopkcb_top further down. Every other value, including an unrecognised
         ' one, shows this form.
@@ -17,13 +24,6 @@ Partial Public Class desktopkcb_side
             Case Else
                 Me.Show()
         End Select
-        ' Dir returns an empty string when no file matches. So the default "right" is written only
-        ' when kcb.location.dll is absent, and an existing value is never overwritten.
-        Dim disp_line_kcbwD As String = Dir(Application.StartupPath + "\lib\sys\kcb.location.dll")
-        If Not disp_line_kcbwD = "" Then
-        Else
-            System.IO.File.WriteAllText(Application.StartupPath + "\lib\sys\kcb.location.dll", "right")
-        End If
         ' Only the exact text "1" keeps the form. Any other content disposes it, including an
         ' empty file or "1" followed by a line break. When the file is absent, "1" is written and
         ' the form stays.
@@ -33,6 +33,7 @@ Partial Public Class desktopkcb_side
                 Case "1"
                 Case Else
                     Me.Dispose()
+                    Exit Sub
             End Select
         Else
             System.IO.File.WriteAllText(Application.StartupPath + "\lib\sys\kcb.showyn.dll", "1")
@@ -987,8 +988,8 @@ Partial Public Class desktopkcb_side
         ' to four digits, so the companion can split the file every four characters.
         Dim FC_sz_W, FC_sz_H, FC_ltn_XZ, FC_ltn_YZ As String
         ' The four-digit width holds for 0 to 9999. A value of 10000 or more keeps all its digits.
-        ' A negative value, such as Left -20 from the left dock, passes the first test and becomes
-        ' "000-20".
+        ' A negative value, such as Left -20 from the left dock, takes its sign as the first of the
+        ' four characters: "-020".
         If Me.Width < 10 Then : FC_sz_W = "000" & Me.Width : Else
             If Me.Width < 100 Then : FC_sz_W = "00" & Me.Width : Else
                 If Me.Width < 1000 Then : FC_sz_W = "0" & Me.Width : Else
@@ -1000,7 +1001,7 @@ Partial Public Class desktopkcb_side
         ' Width first, then height, e.g. width 122 and height 1040 give "01221040".
         System.IO.File.WriteAllText(Application.StartupPath + "\liveport\" & "dsktplsn.size.dll", FC_sz_W & FC_sz_H)
 
-        If Me.Left < 10 Then : FC_ltn_XZ = "000" & Me.Left : Else
+        If Me.Left < 0 Then : FC_ltn_XZ = Format(Me.Left, "000") : ElseIf Me.Left < 10 Then : FC_ltn_XZ = "000" & Me.Left : Else
             If Me.Left < 100 Then : FC_ltn_XZ = "00" & Me.Left : Else
                 If Me.Left < 1000 Then : FC_ltn_XZ = "0" & Me.Left : Else
                     FC_ltn_XZ = Me.Left : End If : End If : End If

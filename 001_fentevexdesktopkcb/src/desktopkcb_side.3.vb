@@ -19,7 +19,7 @@ Partial Public Class desktopkcb_side
     ''' </summary>
     Private Sub mk_op_to_0_Tick(sender As Object, e As EventArgs) Handles mk_op_to_0.Tick
         Opacity += -0.1
-        If Opacity = 0.4 Then
+        If Math.Round(Opacity, 1) = 0.4 Then
             mk_op_to_0.Interval = 15
         End If
         If Opacity = 0 Then

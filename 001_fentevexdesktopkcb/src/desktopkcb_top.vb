@@ -19,8 +19,8 @@ Public Class desktopkcb_top
 
     Private Sub mk_op_to_0_Tick(sender As Object, e As EventArgs) Handles mk_op_to_0.Tick
         Me.Opacity = Me.Opacity + (-0.1)
-        If Me.Opacity = 0.4 Then
-            mk_op_to_100.Interval = 15
+        If Math.Round(Me.Opacity, 1) = 0.4 Then
+            mk_op_to_0.Interval = 15
         End If
         If Me.Opacity = 0 Then
             mk_op_to_0.Enabled = False

@@ -50,9 +50,12 @@ Public Class MainWindow
         End If
 
         ' The flag file must exist, or ReadAllText throws. Setting False raises no event because
-        ' False is the default, while setting True starts the helper.
+        ' False is the default, and setting True would start the helper again, so its handler is
+        ' removed meanwhile.
         If File.ReadAllText(System.AppDomain.CurrentDomain.BaseDirectory + "\lib\sys\kcb.showyn.dll") = "1" Then
+            RemoveHandler show_lsnsd.Checked, AddressOf show_lsnsd_Checked
             show_lsnsd.IsChecked = True
+            AddHandler show_lsnsd.Checked, AddressOf show_lsnsd_Checked
         Else
             show_lsnsd.IsChecked = False
         End If

@@ -20,6 +20,7 @@ Public Class loadprocessform
     Public dpidocactm As Date
     Public USBmgrdocactm As Date
     Public PWRmgrdocactm As Date
+    Public Updatemgrtm As Date
     Private Sub loadprocessform_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error GoTo L0
         IO.File.WriteAllText(Application.StartupPath & "\liveport\WrongTimes.dll", "1")
@@ -45,8 +46,10 @@ L0:
         If Dir(Application.StartupPath & "\lib\sys\AutoCheckUpdates.dll") = "" Then IO.File.WriteAllText(Application.StartupPath & "\lib\sys\AutoCheckUpdates.dll", "1")
         If IO.File.ReadAllText(Application.StartupPath & "\lib\sys\AutoCheckUpdates.dll") = "1" Then
             ' The timer interval is 950 ms, below one second, so the check cannot step over second
-            ' 0 of minute 0.
-            If Now.Minute = 0 And Now.Second = 0 Then
+            ' 0 of minute 0. It can tick twice within that second, so a start less than a second
+            ' ago is not repeated.
+            If Now.Minute = 0 And Now.Second = 0 And Now.Subtract(Updatemgrtm).TotalSeconds > 1 Then
+                Updatemgrtm = Now
                 Process.Start(Application.StartupPath & "\Updatemgr.exe", "alwstart")
             End If
         End If
@@ -180,15 +183,17 @@ L0:
 
                 For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Update")
                     ' A staged file whose version matches the installed one is deleted. Otherwise
-                    ' the installed copy is deleted, the staged file is copied in, and then the
-                    ' staged file is removed.
-                    If FileVersionInfo.GetVersionInfo(foundFile).FileVersion = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\" & IO.Path.GetFileName(foundFile)).FileVersion Then
+                    ' (or with no installed copy) the installed copy is deleted, the staged file is
+                    ' copied in, and then the staged file is removed, unless the copy failed, so that
+                    ' the next update run tries it again.
+                    If IO.File.Exists(Application.StartupPath & "\" & IO.Path.GetFileName(foundFile)) AndAlso FileVersionInfo.GetVersionInfo(foundFile).FileVersion = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\" & IO.Path.GetFileName(foundFile)).FileVersion Then
                         Kill(foundFile)
                     Else
                         Kill(Application.StartupPath & "\" & IO.Path.GetFileName(foundFile))
+                        Err.Clear()
                         IO.File.Copy(foundFile, Application.StartupPath & "\" & IO.Path.GetFileName(foundFile))
                         Thread.Sleep(500)
-                        Kill(foundFile)
+                        If Err.Number = 0 Then Kill(foundFile)
 
                     End If
                 Next

@@ -213,17 +213,18 @@ L0:
     End Sub
 
     Private Sub loadtextrefresh_Tick(sender As System.Object, e As System.EventArgs) Handles loadtextrefresh.Tick
-        ' The whole file is reread on every tick at the default 100 ms interval, so it must stay
-        ' present and readable. New text shows within one tick.
+        ' The whole file is reread on every tick at the default 100 ms interval. New text shows
+        ' within one tick; while the file is missing or locked, the last text stays.
+        On Error Resume Next
         loadtext.Text = ReadAllText(Application.StartupPath & "\liveport\eacloadtext.dll")
     End Sub
 
     Private Sub mk_op_to_0_Tick(sender As System.Object, e As System.EventArgs) Handles mk_op_to_0.Tick
-        ' Steps of 0.2 every 25 ms take the window from opaque to clear in roughly 125 ms. It is
-        ' closed and disposed only once opacity reads 0.
+        ' Steps of 0.2 every 25 ms, then every 15 ms from 0.4, take the window from opaque to clear
+        ' in roughly 120 ms. It is closed and disposed only once opacity reads 0.
         opacity -= 0.2
-        If opacity = 0.4 Then
-            mk_op_to_100.Interval = 15
+        If Math.Round(opacity, 1) = 0.4 Then
+            mk_op_to_0.Interval = 15
         End If
         If opacity = 0 Then
             mk_op_to_0.enabled = False : Me.Close() : Me.Dispose()

@@ -57,9 +57,11 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 		if (System.IO.File.ReadAllText(Application.StartupPath + @"\lib\sys\kcb.showyn.dll") == "1")
 		{
 			// The CheckedChanged handlers are already wired by the designer, so a change of state
-			// here runs them. This box in particular starts or kills the timetable process and
-			// sleeps for a second.
+			// here runs them. This box's handler starts the timetable process and sleeps for a
+			// second, so it is unhooked while the saved state is shown.
+			show_lsnsd.CheckedChanged -= show_lsnsd_CheckedChanged;
 			show_lsnsd.CheckState = System.Windows.Forms.CheckState.Checked; ;
+			show_lsnsd.CheckedChanged += show_lsnsd_CheckedChanged;
 		}
 		else
 		{

@@ -68,13 +68,13 @@ namespace fentevex.getdpi
                 {
                     if((Operators.CompareString(FileSystem.Dir(global::System.Windows.Forms.Application.StartupPath + "\\lib\\model\\new.dll", FileAttribute.Normal), "", false) == 0))
                     {
-                        global::System.IO.File.Create(global::System.Windows.Forms.Application.StartupPath + "\\lib\\model\\new.dll");
+                        global::System.IO.File.Create(global::System.Windows.Forms.Application.StartupPath + "\\lib\\model\\new.dll").Dispose();
                         global::System.IO.File.Copy(global::System.Windows.Forms.Application.StartupPath + "\\lib\\model\\new.dll", global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll");
                         // Button1 is designed 100 px wide at 96 DPI with AutoScaleMode.Dpi, so its
                         // runtime width over 100 gives the scale factor, e.g. 150 px at 144 DPI
-                        // gives 1.5. Stored content that is not a number throws here, and control
-                        // jumps to the catch block.
-                        if((Conversions.ToDouble(My.MyProject.Computer.FileSystem.ReadAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll")) == (double)Button1.Width / 100d))
+                        // gives 1.5. The new template is empty, which Val reads as 0, a changed
+                        // scale.
+                        if((Conversion.Val(My.MyProject.Computer.FileSystem.ReadAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll")) == (double)Button1.Width / 100d))
                         {
                         }
                         else

@@ -13,7 +13,14 @@ namespace fentevex.Tests
             ClearLogs();
             SetCommandLine(fentevex.getdpi.My.MyProject.Application, "alwstart");
             var probe = new fentevex.getdpi.getdpi();
-            WriteData(@"lib\sys\dpi.dll", storedScale ?? Conversions.ToString(probe.Button1.Width / 100d));
+            // An empty stored scale stands for none: no dpi.dll and no template for it.
+            if (storedScale == "")
+            {
+                File.Delete(AppPath(@"lib\sys\dpi.dll"));
+                Directory.CreateDirectory(AppPath(@"lib\model"));
+                File.Delete(AppPath(@"lib\model\new.dll"));
+            }
+            else WriteData(@"lib\sys\dpi.dll", storedScale ?? Conversions.ToString(probe.Button1.Width / 100d));
             File.Delete(AppPath(@"lib\sys\dsktp.sd.leftCHAZHI.dll"));
             if (leftOffset != null) WriteData(@"lib\sys\dsktp.sd.leftCHAZHI.dll", leftOffset);
             probe.Show();
@@ -32,6 +39,14 @@ namespace fentevex.Tests
             RunProbe("9", null);
             Assert.True(PumpUntil(() => EventLog().Contains("更新了DPI")));
             Assert.Equal("0", ReadData(@"lib\sys\dsktp.sd.leftCHAZHI.dll"));
+        }
+
+        [Fact]
+        public void FirstRunStoresTheScaleAndLogsIt()
+        {
+            RunProbe("", "7");
+            Assert.True(PumpUntil(() => EventLog().Contains("更新了DPI")));
+            Assert.DoesNotContain("更新DPI时遇到错误", EventLog());
         }
 
         [Fact]

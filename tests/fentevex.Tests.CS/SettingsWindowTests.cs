@@ -113,6 +113,17 @@ namespace fentevex.Tests
         }
 
         [Fact]
+        public void OpeningWithTheTimetableOnShowsItOnAndStartsNoOtherTimetable()
+        {
+            WriteData(@"lib\sys\kcb.showyn.dll", "1");
+            var window = Open();
+            Assert.True(window.show_lsnsd.Checked);
+            PumpUntil(() => EventLog().Contains("fentevex.desktopkcb正在启动"), 5);
+            Assert.DoesNotContain("fentevex.desktopkcb正在启动", EventLog());
+            window.Dispose();
+        }
+
+        [Fact]
         public void CheckForUpdatesStartsUpdatemgrAndTheCloseButtonFadesOut()
         {
             var window = Open();

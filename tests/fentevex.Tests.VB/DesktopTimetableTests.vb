@@ -59,7 +59,10 @@ Public Class DesktopTimetableTests
 
     <Fact>
     Sub SideBarDocksAtTheEdgeShowsTodaysIconsAndWritesItsBounds()
+        ' First run: with no location yet, the right edge is written as the default.
+        File.Delete(AppPath("lib\sys\kcb.location.dll"))
         Dim side As desktopkcb_side = StartSide()
+        Assert.Equal("right", ReadData("lib\sys\kcb.location.dll"))
         Dim area As Rectangle = Screen.PrimaryScreen.WorkingArea
         Assert.True(PumpUntil(Function() EventLog().Contains("正在启动")))
         Assert.Equal(New Size(50, 47), side.X13.Size)
@@ -164,6 +167,8 @@ Public Class DesktopTimetableTests
         Assert.Equal("left", ReadData("lib\sys\kcb.location.dll"))
         Assert.True(Redraws(side))
         Assert.Equal(-20, side.Left)
+        ' The sign takes the first of the four characters.
+        Assert.Equal("-0200000", ReadData("liveport\dsktplsn.location.dll"))
 
         side.ltop.PerformClick()
         Assert.Equal("top", ReadData("lib\sys\kcb.location.dll"))

@@ -12,6 +12,11 @@ Public Class SplashTests
         Assert.True(PumpUntil(Function() splash.loadtext.Text = "启动系统"))
         WriteData("liveport\eacloadtext.dll", "启动更新")
         Assert.True(PumpUntil(Function() splash.loadtext.Text = "启动更新"))
+        ' While the file is missing, the last text stays.
+        File.Delete(AppPath("liveport\eacloadtext.dll"))
+        Tick(splash.loadtextrefresh)
+        Assert.Equal("启动更新", splash.loadtext.Text)
+        WriteData("liveport\eacloadtext.dll", "启动更新")
         Assert.True(PumpUntil(Function() splash.Opacity = 1))
         Assert.False(splash.IsDisposed)
 

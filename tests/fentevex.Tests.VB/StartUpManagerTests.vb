@@ -86,11 +86,22 @@ Public Class StartUpManagerTests
         File.Copy(AppPath("System.Memory.dll"), AppPath("Update\fentevex.Sysst.WPF.pdb"), True)
         File.Copy(AppPath("fentevex.UpdateChecker.exe"), AppPath("Update\fentevex.UpdateChecker.exe"), True)
         Dim installedChecker As Byte() = File.ReadAllBytes(AppPath("fentevex.UpdateChecker.exe"))
+        ' A staged file with no installed copy is installed; one whose installed copy can be neither
+        ' deleted nor replaced (here an immutable one) stays staged.
+        File.Copy(AppPath("System.Buffers.dll"), AppPath("Update\fentevex.extra.dll"), True)
+        File.Copy(AppPath("System.Memory.dll"), AppPath("Update\fentevex.locked.dll"), True)
+        File.Copy(AppPath("System.Buffers.dll"), AppPath("fentevex.locked.dll"), True)
+        Process.Start("chattr", "+i " & AppPath("fentevex.locked.dll")).WaitForExit()
         ' The manager blocks its own thread while it updates, so the splash text is watched from another.
         Dim shown As New List(Of String), splashSeen As Boolean, watching As Boolean = True
         Dim watcher As New Thread(Sub()
                                       Do While watching
-                                          Dim text As String = ReadData("liveport\eacloadtext.dll")
+                                          ' Shared for writing, so that this read never fails the manager's write in
+                                          ' the same process.
+                                          Dim text As String
+                                          Using reader As New StreamReader(File.Open(AppPath("liveport\eacloadtext.dll"), FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+                                              text = reader.ReadToEnd()
+                                          End Using
                                           If text <> "" AndAlso (shown.Count = 0 OrElse shown.Last() <> text) Then shown.Add(text)
                                           If Not splashSeen Then splashSeen = Running("fentevex.load.exe alwstart").Length > 0
                                           Thread.Sleep(5)
@@ -112,9 +123,15 @@ Public Class StartUpManagerTests
             Assert.Equal(File.ReadAllBytes(AppPath("System.Buffers.dll")), File.ReadAllBytes(AppPath("fentevex.Sysst.WPF.exe")))
             Assert.Equal(File.ReadAllBytes(AppPath("System.Memory.dll")), File.ReadAllBytes(AppPath("fentevex.Sysst.WPF.pdb")))
             Assert.Equal(installedChecker, File.ReadAllBytes(AppPath("fentevex.UpdateChecker.exe")))
-            Assert.Empty(Directory.GetFiles(AppPath("Update")))
+            Assert.Equal(File.ReadAllBytes(AppPath("System.Buffers.dll")), File.ReadAllBytes(AppPath("fentevex.extra.dll")))
+            Assert.Equal(File.ReadAllBytes(AppPath("System.Buffers.dll")), File.ReadAllBytes(AppPath("fentevex.locked.dll")))
+            Assert.Equal({AppPath("Update\fentevex.locked.dll")}, Directory.GetFiles(AppPath("Update")))
         Finally
             watching = False
+            Process.Start("chattr", "-i " & AppPath("fentevex.locked.dll")).WaitForExit()
+            File.Delete(AppPath("fentevex.locked.dll"))
+            File.Delete(AppPath("Update\fentevex.locked.dll"))
+            File.Delete(AppPath("fentevex.extra.dll"))
             EndStartedPrograms()
         End Try
     End Sub

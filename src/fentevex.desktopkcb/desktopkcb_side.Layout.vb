@@ -28,8 +28,8 @@ Partial Public Class desktopkcb_side
         ' empty file or "1" followed by a line break. When the file is absent, "1" is written and
         ' the form stays.
         If Not Dir(Application.StartupPath + "\lib\sys\kcb.showyn.dll") = "" Then
-            Dim js_statu_jsg = System.IO.File.ReadAllText(Application.StartupPath + "\lib\sys\kcb.showyn.dll")
-            Select Case js_statu_jsg
+            Dim showyntext = System.IO.File.ReadAllText(Application.StartupPath + "\lib\sys\kcb.showyn.dll")
+            Select Case showyntext
                 Case "1"
                 Case Else
                     Me.Dispose()

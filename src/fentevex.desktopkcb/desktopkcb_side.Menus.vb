@@ -146,18 +146,18 @@ Partial Public Class desktopkcb_side
         End Select
     End Sub
     Private Sub X1_Click(sender As Object, e As EventArgs) Handles X1.Click
-        Dim BackUP As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
+        Dim user_day_timetable As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
         ' sender.name is resolved at run time, so every X control that uses this handler must have
         ' a name of "X" followed by its slot number.
-        Dim temp4 As String = sender.name
+        Dim btnnm As String = sender.name
         ' The slot number comes from the control name after its "X", so "X3" gives 3 and "X13"
         ' gives 13. The file holds 13 slots of two characters each, 26 in all. This keeps the
         ' (n-1)*2 characters before the slot; for X3 that is the first 4.
-        defaultlsnstr1 = Mid(BackUP, 1, (Mid(sender.name, 2, temp4.Length - 1) - 1) * 2)
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (Mid(sender.name, 2, btnnm.Length - 1) - 1) * 2)
         ' This keeps the characters after the slot: they start at position n*2+1 and run for
         ' 26-n*2 characters. For X3 that is 20 characters from position 7, and for X13 it is
         ' empty.
-        defaultlsnstr2 = Mid(BackUP, 1 + Mid(sender.name, 2, temp4.Length - 1) * 2, 26 - Mid(sender.name, 2, temp4.Length - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + Mid(sender.name, 2, btnnm.Length - 1) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         ' For X1 this takes "1", and for X13 it takes "13".
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
@@ -222,34 +222,34 @@ Partial Public Class desktopkcb_side
         surface_re.Enabled = True
     End Sub
     Private Sub X13_Click(sender As Object, e As EventArgs) Handles X13.Click
-        Dim BackUP As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
-        Dim temp4 As String = sender.name
-        defaultlsnstr1 = Mid(BackUP, 1, (Mid(sender.name, 2, temp4.Length - 1) - 1) * 2)
-        defaultlsnstr2 = Mid(BackUP, 1 + Mid(sender.name, 2, temp4.Length - 1) * 2, 26 - Mid(sender.name, 2, temp4.Length - 1) * 2)
+        Dim user_day_timetable As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (Mid(sender.name, 2, btnnm.Length - 1) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + Mid(sender.name, 2, btnnm.Length - 1) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
     Private Sub X3_Click(sender As Object, e As EventArgs) Handles X3.Click
-        Dim BackUP As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
-        Dim temp4 As String = sender.name
-        defaultlsnstr1 = Mid(BackUP, 1, (Mid(sender.name, 2, temp4.Length - 1) - 1) * 2)
-        defaultlsnstr2 = Mid(BackUP, 1 + Mid(sender.name, 2, temp4.Length - 1) * 2, 26 - Mid(sender.name, 2, temp4.Length - 1) * 2)
+        Dim user_day_timetable As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (Mid(sender.name, 2, btnnm.Length - 1) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + Mid(sender.name, 2, btnnm.Length - 1) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
     Private Sub X4_Click(sender As Object, e As EventArgs) Handles X4.Click
-        Dim BackUP As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
-        Dim temp4 As String = sender.name
-        defaultlsnstr1 = Mid(BackUP, 1, (Mid(sender.name, 2, temp4.Length - 1) - 1) * 2)
-        defaultlsnstr2 = Mid(BackUP, 1 + Mid(sender.name, 2, temp4.Length - 1) * 2, 26 - Mid(sender.name, 2, temp4.Length - 1) * 2)
+        Dim user_day_timetable As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (Mid(sender.name, 2, btnnm.Length - 1) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + Mid(sender.name, 2, btnnm.Length - 1) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
     Private Sub X5_Click(sender As Object, e As EventArgs) Handles X5.Click
-        Dim BackUP As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
-        Dim temp4 As String = sender.name
-        defaultlsnstr1 = Mid(BackUP, 1, (Mid(sender.name, 2, temp4.Length - 1) - 1) * 2)
-        defaultlsnstr2 = Mid(BackUP, 1 + Mid(sender.name, 2, temp4.Length - 1) * 2, 26 - (Mid(sender.name, 2, temp4.Length - 1)) * 2)
+        Dim user_day_timetable As String = IO.File.ReadAllText(Application.StartupPath + "\lib\user\lsnsd_" + weekcode + ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (Mid(sender.name, 2, btnnm.Length - 1) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + Mid(sender.name, 2, btnnm.Length - 1) * 2, 26 - (Mid(sender.name, 2, btnnm.Length - 1)) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub

@@ -3,71 +3,72 @@ Partial Public Class desktopkcb_side
     Inherits System.Windows.Forms.Form
 
     Private Sub X6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles X6.Click
-        Dim readf As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
-        Dim readstr As String = sender.name
+        Dim user_day_timetable As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
+        Dim btnnm As String = sender.name
         ' The slot number is the control name after the leading "X", and each slot takes two
         ' characters of the week file. For X6, defaultlsnstr1 is characters 1-10 (slots 1-5) and
-        ' defaultlsnstr2 is Mid(readf, 13, 14), characters 13-26 (slots 7-13), so slot 6's own
-        ' pair (11-12) is left out.
-        defaultlsnstr1 = Mid(readf, 1, CDbl(CDbl(Mid(sender.name, 2, readstr.Length - 1)) - 1) * 2)
-        ' The length 26 - n*2 assumes a 26-character line of 13 slots. For X12 this is Mid(readf,
-        ' 25, 2). A shorter file gives shorter or empty pieces rather than an error.
-        defaultlsnstr2 = Mid(readf, 1 + CDbl(Mid(sender.name, 2, readstr.Length - 1)) * 2, 26 - (Mid(sender.name, 2, readstr.Length - 1) * 2))
+        ' defaultlsnstr2 is Mid(user_day_timetable, 13, 14), characters 13-26 (slots 7-13), so slot
+        ' 6's own pair (11-12) is left out.
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (CDbl(Mid(sender.name, 2, btnnm.Length - 1)) - 1) * 2)
+        ' The length 26 - n*2 assumes a 26-character line of 13 slots. For X12 this is
+        ' Mid(user_day_timetable, 25, 2). A shorter file gives shorter or empty pieces rather than an
+        ' error.
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + CDbl(Mid(sender.name, 2, btnnm.Length - 1)) * 2, 26 - (Mid(sender.name, 2, btnnm.Length - 1) * 2))
         ' Two characters after the "X" give "6" for X6 and "10" for X10.
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
 
     Private Sub X7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles X7.Click
-        Dim readf As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
-        Dim readstr As String = sender.name
-        defaultlsnstr1 = Mid(readf, 1, CDbl(CDbl(Mid(sender.name, 2, readstr.Length - 1)) - 1) * 2)
-        defaultlsnstr2 = Mid(readf, 1 + CDbl(Mid(sender.name, 2, readstr.Length - 1)) * 2, 26 - Mid(sender.name, 2, readstr.Length - 1) * 2)
+        Dim user_day_timetable As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (CDbl(Mid(sender.name, 2, btnnm.Length - 1)) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + CDbl(Mid(sender.name, 2, btnnm.Length - 1)) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
 
     Private Sub X8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles X8.Click
-        Dim readf As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
-        Dim readstr As String = sender.name
-        defaultlsnstr1 = Mid(readf, 1, CDbl(CDbl(Mid(sender.name, 2, readstr.Length - 1)) - 1) * 2)
-        defaultlsnstr2 = Mid(readf, 1 + CDbl(Mid(sender.name, 2, readstr.Length - 1)) * 2, 26 - Mid(sender.name, 2, readstr.Length - 1) * 2)
+        Dim user_day_timetable As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (CDbl(Mid(sender.name, 2, btnnm.Length - 1)) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + CDbl(Mid(sender.name, 2, btnnm.Length - 1)) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
 
     Private Sub X9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles X9.Click
-        Dim readf As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
-        Dim readstr As String = sender.name
-        defaultlsnstr1 = Mid(readf, 1, CDbl(CDbl(Mid(sender.name, 2, readstr.Length - 1)) - 1) * 2)
-        defaultlsnstr2 = Mid(readf, 1 + CDbl(Mid(sender.name, 2, readstr.Length - 1)) * 2, 26 - Mid(sender.name, 2, readstr.Length - 1) * 2)
+        Dim user_day_timetable As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (CDbl(Mid(sender.name, 2, btnnm.Length - 1)) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + CDbl(Mid(sender.name, 2, btnnm.Length - 1)) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
 
     Private Sub X10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles X10.Click
-        Dim readf As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
-        Dim readstr As String = sender.name
-        defaultlsnstr1 = Mid(readf, 1, CDbl(CDbl(Mid(sender.name, 2, readstr.Length - 1)) - 1) * 2)
-        defaultlsnstr2 = Mid(readf, 1 + CDbl(Mid(sender.name, 2, readstr.Length - 1)) * 2, 26 - Mid(sender.name, 2, readstr.Length - 1) * 2)
+        Dim user_day_timetable As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (CDbl(Mid(sender.name, 2, btnnm.Length - 1)) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + CDbl(Mid(sender.name, 2, btnnm.Length - 1)) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
 
     Private Sub X11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles X11.Click
-        Dim readf As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
-        Dim readstr As String = sender.name
-        defaultlsnstr1 = Mid(readf, 1, CDbl(CDbl(Mid(sender.name, 2, readstr.Length - 1)) - 1) * 2)
-        defaultlsnstr2 = Mid(readf, 1 + CDbl(Mid(sender.name, 2, readstr.Length - 1)) * 2, 26 - Mid(sender.name, 2, readstr.Length - 1) * 2)
+        Dim user_day_timetable As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (CDbl(Mid(sender.name, 2, btnnm.Length - 1)) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + CDbl(Mid(sender.name, 2, btnnm.Length - 1)) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
 
     Private Sub X12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles X12.Click
-        Dim readf As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
-        Dim readstr As String = sender.name
-        defaultlsnstr1 = Mid(readf, 1, CDbl(CDbl(Mid(sender.name, 2, readstr.Length - 1)) - 1) * 2)
-        defaultlsnstr2 = Mid(readf, 1 + CDbl(Mid(sender.name, 2, readstr.Length - 1)) * 2, 26 - Mid(sender.name, 2, readstr.Length - 1) * 2)
+        Dim user_day_timetable As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (CDbl(Mid(sender.name, 2, btnnm.Length - 1)) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + CDbl(Mid(sender.name, 2, btnnm.Length - 1)) * 2, 26 - Mid(sender.name, 2, btnnm.Length - 1) * 2)
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub
@@ -144,7 +145,7 @@ Partial Public Class desktopkcb_side
     ''' Samples the work-area height into ss2 and ss1 on alternate ticks. The first three ticks only
     ''' count up sswait, so both samples are set before the first comparison.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles auto_repair.Tick
+    Private Sub auto_repair_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles auto_repair.Tick
         If sswait = 3 Then
             If ss1 = ss2 Then
             Else
@@ -174,8 +175,7 @@ Partial Public Class desktopkcb_side
         ' to LAL_1 and disposes the form.
         On Error GoTo LAL_1
         If My.Application.CommandLineArgs(0) = "alwstart" Then
-            Dim titletextre As String = "正在启动"
-            System.Diagnostics.Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & titletextre)
+            System.Diagnostics.Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & "正在启动")
             Me.BackColor = TransparencyKey
             ' This exit skips LAL_1. Any first argument other than "alwstart" falls through and
             ' disposes the form.
@@ -208,10 +208,10 @@ LAL_1:
     End Sub
 
     Private Sub X2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles X2.Click
-        Dim readf As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
-        Dim readstr As String = sender.name
-        defaultlsnstr1 = Mid(readf, 1, CDbl(CDbl(Mid(sender.name, 2, readstr.Length - 1)) - 1) * 2)
-        defaultlsnstr2 = Mid(readf, 1 + CDbl(Mid(sender.name, 2, readstr.Length - 1)) * 2, 26 - (Mid(sender.name, 2, readstr.Length - 1) * 2))
+        Dim user_day_timetable As String = System.IO.File.ReadAllText(Application.StartupPath & "\lib\user\lsnsd_" & weekcode & ".dll")
+        Dim btnnm As String = sender.name
+        defaultlsnstr1 = Mid(user_day_timetable, 1, (CDbl(Mid(sender.name, 2, btnnm.Length - 1)) - 1) * 2)
+        defaultlsnstr2 = Mid(user_day_timetable, 1 + CDbl(Mid(sender.name, 2, btnnm.Length - 1)) * 2, 26 - (Mid(sender.name, 2, btnnm.Length - 1) * 2))
         kcbchangecode = Mid(sender.name, 2, 2)
         kcbchangeselectmenu.Show()
     End Sub

@@ -198,23 +198,23 @@ Public Class desktopkcb_top
         Else
             minute = ""
         End If
-        Dim iswinver7 As Integer
+        Dim weekdaynumber As Integer
         ' With "1" the Sunday-based weekday number (Sunday=1) goes straight to WeekdayName.
         ' Otherwise it is shifted to Monday=1 … Sunday=7.
         If IO.File.ReadAllText(Application.StartupPath + "\lib\sys\iswinver7.dll") = "1" Then
-            iswinver7 = Weekday(Now, FirstDayOfWeek.Sunday)
+            weekdaynumber = Weekday(Now, FirstDayOfWeek.Sunday)
         Else
-            ' iswinver7 starts at 0 here, so += works as a plain assignment. A Wednesday gives 4-1
-            ' = 3.
-            iswinver7 += Weekday(Now, FirstDayOfWeek.Sunday) - 1
+            ' weekdaynumber starts at 0 here, so += works as a plain assignment. A Wednesday gives
+            ' 4-1 = 3.
+            weekdaynumber += Weekday(Now, FirstDayOfWeek.Sunday) - 1
             ' Sunday gives 1-1 = 0, which is moved to 7.
-            If iswinver7 = 0 Then
-                iswinver7 = 7
+            If weekdaynumber = 0 Then
+                weekdaynumber = 7
             End If
         End If
         ' WeekdayName reads the number relative to the system's first day of the week. The mapping
         ' above decides which name appears.
-        time_week.Text = Now.Hour & ":" & minute & Now.Minute & " " & WeekdayName(iswinver7, , FirstDayOfWeek.System)
+        time_week.Text = Now.Hour & ":" & minute & Now.Minute & " " & WeekdayName(weekdaynumber, , FirstDayOfWeek.System)
 
     End Sub
 

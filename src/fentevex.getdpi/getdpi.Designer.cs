@@ -6,7 +6,7 @@ namespace fentevex.getdpi
     [global::Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]
     public partial class getdpi : global::System.Windows.Forms.Form
     {
-        public bool w;
+        public bool failed;
 
         /// <summary>
         /// 必需的设计器变量。

@@ -13,7 +13,7 @@ namespace fentevex.getdpi
             // form loads.
             Load += new global::System.EventHandler(getdpi_Load);
             Shown += new global::System.EventHandler(getdpi_Shown);
-            w = true;
+            failed = true;
             InitializeComponent();
         }
 
@@ -26,9 +26,8 @@ namespace fentevex.getdpi
                 // running. With no arguments, indexing throws, and the catch disposes the form.
                 if((Operators.CompareString(My.MyProject.Application.CommandLineArgs[0], "alwstart", false) == 0))
                 {
-                    string text = "正在启动";
                     // The logger gets the product name and message joined with no separator.
-                    global::System.Diagnostics.Process.Start(System.Convert.ToString(global::System.Windows.Forms.Application.StartupPath + "\\eventlogsmgr.exe"), System.Convert.ToString(global::System.Windows.Forms.Application.ProductName + text));
+                    global::System.Diagnostics.Process.Start(global::System.Windows.Forms.Application.StartupPath + "\\eventlogsmgr.exe", global::System.Windows.Forms.Application.ProductName + "正在启动");
                 }
                 else
                 {
@@ -54,14 +53,12 @@ namespace fentevex.getdpi
         private void Timer1_Tick(object sender, global::System.EventArgs e)
         {
             Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
-            string text = default;
-            string text2 = default;
-            bool arg = default;
-            string text3 = default;
+            string widthText = default;
+            string heightText = default;
             try
             {
                 // Set before any file work, so the catch block can tell the run failed.
-                w = true;
+                failed = true;
                 // FileSystem.Dir returns an empty string when no file matches, so this branch runs
                 // only when dpi.dll is missing.
                 if((Operators.CompareString(FileSystem.Dir(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll", FileAttribute.Normal), "", false) == 0))
@@ -74,7 +71,7 @@ namespace fentevex.getdpi
                         // runtime width over 100 gives the scale factor, e.g. 150 px at 144 DPI
                         // gives 1.5. The new template is empty, which Val reads as 0, a changed
                         // scale.
-                        if((Conversion.Val(My.MyProject.Computer.FileSystem.ReadAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll")) == (double)Button1.Width / 100d))
+                        if((Conversion.Val(My.MyProject.Computer.FileSystem.ReadAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll")) == Button1.Width / 100d))
                         {
                         }
                         else
@@ -84,71 +81,71 @@ namespace fentevex.getdpi
                             dpiupdt.Enabled = true;
                         }
                         // The measured scale is always written back, whether or not it changed.
-                        My.MyProject.Computer.FileSystem.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll", Conversions.ToString((double)Button1.Width / 100d), false);
+                        My.MyProject.Computer.FileSystem.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll", Conversions.ToString(Button1.Width / 100d), false);
                     }
                     else
                     {
                         global::System.IO.File.Copy(global::System.Windows.Forms.Application.StartupPath + "\\lib\\model\\new.dll", global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll");
-                        if((Conversions.ToDouble(My.MyProject.Computer.FileSystem.ReadAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll")) == (double)Button1.Width / 100d))
+                        if((Conversions.ToDouble(My.MyProject.Computer.FileSystem.ReadAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll")) == Button1.Width / 100d))
                         {
                         }
                         else
                         {
                             dpiupdt.Enabled = true;
                         }
-                        My.MyProject.Computer.FileSystem.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll", Conversions.ToString((double)Button1.Width / 100d), false);
+                        My.MyProject.Computer.FileSystem.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll", Conversions.ToString(Button1.Width / 100d), false);
                     }
                 }
                 else
                 {
-                    if((Conversions.ToDouble(My.MyProject.Computer.FileSystem.ReadAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll")) == (double)Button1.Width / 100d))
+                    if((Conversions.ToDouble(My.MyProject.Computer.FileSystem.ReadAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll")) == Button1.Width / 100d))
                     {
                     }
                     else
                     {
                         dpiupdt.Enabled = true;
                     }
-                    My.MyProject.Computer.FileSystem.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll", Conversions.ToString((double)Button1.Width / 100d), false);
+                    My.MyProject.Computer.FileSystem.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dpi.dll", Conversions.ToString(Button1.Width / 100d), false);
                 }
                 // Writes "1" as a flag file.
-                global::System.IO.File.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\liveport\\getdpi_alwNEXTkey.dll", Conversions.ToString(1));
+                global::System.IO.File.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\liveport\\getdpi_alwNEXTkey.dll", "1");
                 global::System.IO.File.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dsktp.tp.frftsz.dll", Conversions.ToString(Button1.Font.Size));
                 if((My.MyProject.Computer.Screen.WorkingArea.Width < 10d))
                 {
                     // Width and height are each zero-padded to four digits, then joined width
                     // first, e.g. 1920x1040 gives "19201040" and 800x600 gives "08000600". A value
                     // of 10000 or more adds a fifth digit.
-                    text = "000" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Width);
+                    widthText = "000" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Width);
                 }
                 else if((My.MyProject.Computer.Screen.WorkingArea.Width < 100d))
                 {
-                    text = "00" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Width);
+                    widthText = "00" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Width);
                 }
                 else if((My.MyProject.Computer.Screen.WorkingArea.Width < 1000d))
                 {
-                    text = "0" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Width);
+                    widthText = "0" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Width);
                 }
                 else
                 {
-                    text = Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Width);
+                    widthText = Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Width);
                 }
                 if((My.MyProject.Computer.Screen.WorkingArea.Height < 10d))
                 {
-                    text2 = "000" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Height);
+                    heightText = "000" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Height);
                 }
                 else if((My.MyProject.Computer.Screen.WorkingArea.Height < 100d))
                 {
-                    text2 = "00" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Height);
+                    heightText = "00" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Height);
                 }
                 else if((My.MyProject.Computer.Screen.WorkingArea.Height < 1000d))
                 {
-                    text2 = "0" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Height);
+                    heightText = "0" + Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Height);
                 }
                 else
                 {
-                    text2 = Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Height);
+                    heightText = Conversions.ToString(My.MyProject.Computer.Screen.WorkingArea.Height);
                 }
-                global::System.IO.File.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\wkar.dll", text + text2);
+                global::System.IO.File.WriteAllText(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\wkar.dll", widthText + heightText);
                 if((Operators.CompareString(FileSystem.Dir(global::System.Windows.Forms.Application.StartupPath + "\\lib\\sys\\dsktp.sd.leftCHAZHI.dll", FileAttribute.Normal), "", false) == 0))
                 {
                     // This offset file is seeded with "0" only when it is missing. An existing
@@ -158,27 +155,23 @@ namespace fentevex.getdpi
                 // Disposal waits for the next wait_to_dispose tick, so a pending dpiupdt tick can
                 // still log.
                 wait_to_dispose.Enabled = true;
-                w = false;
-                arg = w;
-                if(arg)
+                failed = false;
+                if(failed)
                 {
-                    global::System.Diagnostics.Process.Start(System.Convert.ToString(global::System.Windows.Forms.Application.StartupPath + "\\Sysqkstp.exe"), "alwstart");
-                    text3 = "更新DPI时遇到错误";
-                    global::System.Diagnostics.Process.Start(System.Convert.ToString(global::System.Windows.Forms.Application.StartupPath + "\\eventlogsmgr.exe"), System.Convert.ToString(global::System.Windows.Forms.Application.ProductName + text3));
+                    global::System.Diagnostics.Process.Start(global::System.Windows.Forms.Application.StartupPath + "\\Sysqkstp.exe", "alwstart");
+                    global::System.Diagnostics.Process.Start(global::System.Windows.Forms.Application.StartupPath + "\\eventlogsmgr.exe", global::System.Windows.Forms.Application.ProductName + "更新DPI时遇到错误");
                 }
             }
             catch(global::System.Exception exception)
             {
                 Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(exception);
-                // w is still true from the start of this tick if the failure came before the
+                // failed is still true from the start of this tick if the failure came before the
                 // success path cleared it. In that case the companion program is started with
                 // "alwstart" and the error is logged.
-                arg = w;
-                if(arg)
+                if(failed)
                 {
-                    global::System.Diagnostics.Process.Start(System.Convert.ToString(global::System.Windows.Forms.Application.StartupPath + "\\Sysqkstp.exe"), "alwstart");
-                    text3 = "更新DPI时遇到错误";
-                    global::System.Diagnostics.Process.Start(System.Convert.ToString(global::System.Windows.Forms.Application.StartupPath + "\\eventlogsmgr.exe"), System.Convert.ToString(global::System.Windows.Forms.Application.ProductName + text3));
+                    global::System.Diagnostics.Process.Start(global::System.Windows.Forms.Application.StartupPath + "\\Sysqkstp.exe", "alwstart");
+                    global::System.Diagnostics.Process.Start(global::System.Windows.Forms.Application.StartupPath + "\\eventlogsmgr.exe", global::System.Windows.Forms.Application.ProductName + "更新DPI时遇到错误");
                 }
                 Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
             }
@@ -186,8 +179,7 @@ namespace fentevex.getdpi
 
         private void dpiupdt_Tick(object sender, global::System.EventArgs e)
         {
-            string text = "更新了DPI";
-            global::System.Diagnostics.Process.Start(System.Convert.ToString(global::System.Windows.Forms.Application.StartupPath + "\\eventlogsmgr.exe"), System.Convert.ToString(global::System.Windows.Forms.Application.ProductName + text));
+            global::System.Diagnostics.Process.Start(global::System.Windows.Forms.Application.StartupPath + "\\eventlogsmgr.exe", global::System.Windows.Forms.Application.ProductName + "更新了DPI");
             // Disabled after one tick so the update is logged only once per change.
             dpiupdt.Enabled = false;
         }

@@ -11,13 +11,13 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 {
 	public lsnsdedit()
 	{
-		Load += Form1_Load;
+		Load += lsnsdedit_Load;
 		InitializeComponent();
 	}
 
 	//窗体已加载
 
-	private void Form1_Load(object sender, System.EventArgs e)
+	private void lsnsdedit_Load(object sender, System.EventArgs e)
 	{
 		//显示版本号
 
@@ -60,7 +60,7 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 			// here runs them. This box's handler starts the timetable process and sleeps for a
 			// second, so it is unhooked while the saved state is shown.
 			show_lsnsd.CheckedChanged -= show_lsnsd_CheckedChanged;
-			show_lsnsd.CheckState = System.Windows.Forms.CheckState.Checked; ;
+			show_lsnsd.CheckState = System.Windows.Forms.CheckState.Checked;
 			show_lsnsd.CheckedChanged += show_lsnsd_CheckedChanged;
 		}
 		else
@@ -134,13 +134,11 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 			// the window open.
 			if (fentevex.Sysst.My.MyProject.Application.CommandLineArgs[0] == "alwstart")
 			{
-				string de_kind_1 = "打开系统设置";
-
 				ProcessStartInfo de_info_1 = new ProcessStartInfo();
 				de_info_1.FileName = Application.StartupPath + @"\eventlogsmgr.exe";
 				de_info_1.UseShellExecute = true;
 				// The two strings are joined with no separator between them.
-				de_info_1.Arguments = Application.ProductName + de_kind_1;
+				de_info_1.Arguments = Application.ProductName + "打开系统设置";
 				Process de_p_1 = new Process();
 				de_p_1.StartInfo = de_info_1;
 				de_p_1.Start();
@@ -339,19 +337,19 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 		// The handlers are attached only after the saved times are shown, so filling the boxes
 		// here does not trigger them. The timer turns itself off below, so each handler is
 		// attached once. The std2 boxes share the std handlers.
-		std_hour.SelectedIndexChanged += std_hour_SelectedItemChanged;
-		std_minute.SelectedIndexChanged += std_minute_SelectedItemChanged;
-		std2_hour.SelectedIndexChanged += std_hour_SelectedItemChanged;
-		std2_minute.SelectedIndexChanged += std_minute_SelectedItemChanged;
-		rst_hour.SelectedIndexChanged += rst_hour_SelectedItemChanged;
-		rst_minute.SelectedIndexChanged += rst_minute_SelectedItemChanged;		
+		std_hour.SelectedIndexChanged += std_hour_SelectedIndexChanged;
+		std_minute.SelectedIndexChanged += std_minute_SelectedIndexChanged;
+		std2_hour.SelectedIndexChanged += std_hour_SelectedIndexChanged;
+		std2_minute.SelectedIndexChanged += std_minute_SelectedIndexChanged;
+		rst_hour.SelectedIndexChanged += rst_hour_SelectedIndexChanged;
+		rst_minute.SelectedIndexChanged += rst_minute_SelectedIndexChanged;		
 		
 		alweditkey.Enabled = false;
 	}
 
 	//保存时间
 
-	private void std_hour_SelectedItemChanged(object sender, System.EventArgs e)
+	private void std_hour_SelectedIndexChanged(object sender, System.EventArgs e)
 	{
 		// The std2 boxes share this handler, so the sender picks the file: HHMM, as Load reads it.
 		if (sender == std2_hour || sender == std2_minute)
@@ -364,19 +362,19 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 		}
 	}
 
-	private void std_minute_SelectedItemChanged(object sender, System.EventArgs e)
+	private void std_minute_SelectedIndexChanged(object sender, System.EventArgs e)
 	{
-		std_hour_SelectedItemChanged(sender, e);
+		std_hour_SelectedIndexChanged(sender, e);
 	}
 
-	private void rst_hour_SelectedItemChanged(object sender, System.EventArgs e)
+	private void rst_hour_SelectedIndexChanged(object sender, System.EventArgs e)
 	{
 		System.IO.File.WriteAllText(Application.StartupPath + @"\lib\user\pwrtm.rst.dll", rst_hour.Text + rst_minute.Text);
 	}
 
-	private void rst_minute_SelectedItemChanged(object sender, System.EventArgs e)
+	private void rst_minute_SelectedIndexChanged(object sender, System.EventArgs e)
 	{
-		rst_hour_SelectedItemChanged(sender, e);
+		rst_hour_SelectedIndexChanged(sender, e);
 	}
 
 	private void Button1_Click(object sender, System.EventArgs e)

@@ -37,8 +37,7 @@ Public Class MainWindow
     End Sub
 
     Private Sub MainWindow_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
-        Dim ztmcstr As String = "打开系统设置"
-        Dim bat As Process = System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory + "\eventlogsmgr.exe", System.AppDomain.CurrentDomain.BaseDirectory + ztmcstr)
+        System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory + "\eventlogsmgr.exe", System.AppDomain.CurrentDomain.BaseDirectory + "打开系统设置")
         ' Dropping the last 8 characters ("\Desktop") turns C:\Users\name\Desktop into the profile
         ' folder. Dir returns "" when the shortcut is missing.
         If Dir(Mid(CreateObject("Wscript.shell").SpecialFolders("Desktop"), 1, Len(CreateObject("Wscript.shell").SpecialFolders("Desktop")) - 8) + "\AppData\Roaming\Microsoft\Windows\Start Menu\Programs\Startup\FENTEVEX.lnk", vbNormal) = "" Then
@@ -83,7 +82,7 @@ Public Class MainWindow
     Private Sub show_lsnsd_Checked(sender As Object, e As RoutedEventArgs) Handles show_lsnsd.Checked
         File.WriteAllText(System.AppDomain.CurrentDomain.BaseDirectory + "\lib\sys\kcb.showyn.dll", 1)
 
-        Dim bat As Process = System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory + "\fentevex.desktopkcb.exe", "alwstart")
+        System.Diagnostics.Process.Start(System.AppDomain.CurrentDomain.BaseDirectory + "\fentevex.desktopkcb.exe", "alwstart")
         Thread.Sleep(1000)
     End Sub
 

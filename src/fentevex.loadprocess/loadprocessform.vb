@@ -88,8 +88,7 @@ L0:
         On Error GoTo L0
         Select Case ProcessNUM
             Case 0
-                Dim txt As String = "启动系统"
-                Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & txt)
+                Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & "启动系统")
                 If Dir(Application.StartupPath & "\fentevex.load.exe") = "" Then
                 Else
                     If UpdateYN = True Then Process.Start(Application.StartupPath & "\fentevex.load.exe", "alwstart")
@@ -204,8 +203,7 @@ L0:
                 IO.File.WriteAllText(Application.StartupPath & "\liveport\eacloadtext.dll", "重启软件")
                 Thread.Sleep(5000)
                 IO.File.WriteAllText(Application.StartupPath & "\liveport\eacload_STOPkey.dll", Now)
-                Dim txt As String = "完成更新，准备重启软件"
-                Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & txt)
+                Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & "完成更新，准备重启软件")
                 Thread.Sleep(2000)
                 ' Restores the text read at construction before a fresh instance starts and this
                 ' one disposes.
@@ -217,8 +215,7 @@ L0:
                 ' Ends the state machine and hands over to the hourly update check.
                 mainprocess.Enabled = False
 
-                Dim txt As String = "完成启动"
-                Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & txt)
+                Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & "完成启动")
                 Start_Updatemgr.Enabled = True
 
             Case 10
@@ -256,8 +253,7 @@ L0:
     ''' </summary>
     Private Sub wrong_to_dispose_Tick(sender As Object, e As EventArgs) Handles wrong_to_dispose.Tick
         Process.Start(Application.StartupPath & "\Sysqkstp.exe", "alwstart")
-        Dim txt As String = "系统启动时遇到错误"
-        Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & txt)
+        Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & "系统启动时遇到错误")
         Me.Dispose()
         wrong_to_dispose.Enabled = False
     End Sub

@@ -1,9 +1,9 @@
 Public Class UpdateChecker
-    Private Sub USBmgr_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub UpdateChecker_Load(sender As Object, e As EventArgs) Handles Me.Load
 
     End Sub
 
-    Private Sub USBmgr_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub UpdateChecker_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
 
     End Sub

@@ -179,7 +179,7 @@ Public Class eacload
                 load.BackgroundImage = My.Resources.loaddonghua.图片76 : loadtudh = 0
         End Select
     End Sub
-    Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub eacload_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' With no arguments, CommandLineArgs(0) throws. The handler sends that to the same dispose
         ' path as a wrong argument.
         On Error GoTo L0

@@ -192,14 +192,14 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 
 	}
 
-	public bool btlydzt;
+	public bool dragging;
 	public int x;
 	public int y;
 	
 
 	private void PictureBox1_MouseDown(object sender, System.Windows.Forms.MouseEventArgs e)
 	{
-		btlydzt = true;
+		dragging = true;
 		// This stores the cursor's offset from the window's top-left corner, so the window keeps
 		// that offset while it is dragged.
 		x = Cursor.Position.X - this.Left;
@@ -208,7 +208,7 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 
 	private void PictureBox1_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e)
 	{
-		if (btlydzt)
+		if (dragging)
 		{
 			// Dragging moves the window only between MouseDown and MouseUp on the title panel or
 			// label.
@@ -219,12 +219,12 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 
 	private void PictureBox1_MouseUp(object sender, System.Windows.Forms.MouseEventArgs e)
 	{
-		btlydzt = false;
+		dragging = false;
 	}
 
 	private void label1_MouseDown(object sender, System.Windows.Forms.MouseEventArgs e)
 	{
-		btlydzt = true;
+		dragging = true;
 		x = Cursor.Position.X - this.Left;
 		y = Cursor.Position.Y - this.Top;
 
@@ -422,7 +422,7 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 
 	private void label1_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e)
 	{
-		if (btlydzt)
+		if (dragging)
 		{
 			this.Top = Cursor.Position.Y - y;
 			this.Left = Cursor.Position.X - x;
@@ -432,7 +432,7 @@ public partial class lsnsdedit : System.Windows.Forms.Form
 
 	private void label1_MouseUp(object sender, System.Windows.Forms.MouseEventArgs e)
 	{
-		btlydzt = false;
+		dragging = false;
 	}
 }
 }
